@@ -2,16 +2,6 @@
 Partial Class frmAbout
     Inherits System.Windows.Forms.Form
 
-    'Form overrides dispose to clean up the component list.
-    Protected Overloads Overrides Sub Dispose(ByVal disposing As Boolean)
-        If disposing Then
-            If Not (components Is Nothing) Then components.Dispose()
-        End If
-        MyBase.Dispose(disposing)
-    End Sub
-
-    'Required by the Windows Form Designer
-    Private components As System.ComponentModel.IContainer
     Public WithEvents lblTitle As System.Windows.Forms.Label
     Public WithEvents lblVersion As System.Windows.Forms.Label
     Public WithEvents cmdOK As System.Windows.Forms.Button
