@@ -28,6 +28,7 @@ Friend Class frmTip
         ' Writable handle under HKCU, so only the current user's startup list changes.
         Dim key As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
         key.SetValue(name, path)
+        key.Close()
     End Sub
 
     '-- For startup... will remove a key from the Run folder
@@ -35,6 +36,7 @@ Friend Class frmTip
         Dim key As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
         ' False means a missing value is not an error.
         key.DeleteValue(name, False)
+        key.Close()
     End Sub
 
     '----- Load and Display Tip Record -----
@@ -73,6 +75,11 @@ Friend Class frmTip
         FileClose(iFile)
 
         TipsCount = txtrs.Count
+        ' An empty file has no tip to show, so it counts as not loaded.
+        If TipsCount = 0 Then
+            LoadTips = False
+            Exit Function
+        End If
 
         ' Collection indexes start at 1. A value past the end, or 0 from an unset pointer,
         ' restarts at the first tip.
@@ -255,9 +262,9 @@ Friend Class frmTip
         '-- Set up how the menu will appear
         Me.menuItem1.Index = 0
         Me.menuItem1.Text = "S&how"
-        Me.menuItem2.Index = 0
+        Me.menuItem2.Index = 1
         Me.menuItem2.Text = "H&ide"
-        Me.menuItem3.Index = 0
+        Me.menuItem3.Index = 2
         Me.menuItem3.Text = "E&xit"
 
         ' Initialize contextMenu1
@@ -452,15 +459,17 @@ Friend Class frmTip
 
     Private Sub Label6_MouseEnter(ByVal sender As Object, ByVal e As EventArgs) Handles Label6.MouseEnter
         Label6.BackColor = Color.GhostWhite
-        ' The size is set first; the next line derives the underlined style from that font.
-        Label6.Font = New Font("Microsoft Sans Serif", 9)
-        Label6.Font = New Font(Label6.Font, FontStyle.Underline)
+        ' The label's first font is its parent's, which must not be disposed.
+        Dim oldFont As Font = Label6.Font
+        Label6.Font = New Font("Microsoft Sans Serif", 9, FontStyle.Underline)
+        If oldFont IsNot Label6.Parent.Font Then oldFont.Dispose()
     End Sub
 
     Private Sub Label6_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label6.MouseLeave
         Label6.BackColor = Color.Transparent
-        Label6.Font = New Font("Microsoft Sans Serif", 9)
-        Label6.Font = New Font(Label6.Font, FontStyle.Regular)
+        Dim oldFont As Font = Label6.Font
+        Label6.Font = New Font("Microsoft Sans Serif", 9, FontStyle.Regular)
+        If oldFont IsNot Label6.Parent.Font Then oldFont.Dispose()
     End Sub
 
     Private Sub Button_Voice_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button_Voice.Click
