@@ -159,7 +159,7 @@ Friend Class frmTip
     '-- was this program launched when I restarted Windows ??
     Private Sub chkLoadTipsAtStartup_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkLoadTipsAtStartup.CheckStateChanged
         If chkLoadTipsAtStartup.CheckState Then
-            ' The Run value name is the assembly's full display name. Removal at 138 must pass the
+            ' The Run value name is the assembly's full display name. Removal must pass the
             ' identical string or the old entry stays.
             AddCurrentKey(Reflection.Assembly.GetEntryAssembly.FullName, Reflection.Assembly.GetEntryAssembly.Location)
         Else
@@ -181,7 +181,7 @@ Friend Class frmTip
     '-- the options (more) button was clicked by user
     Private Sub CmdOpt_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CmdOpt.Click
         ' 240 is the collapsed height with the options hidden, and 345 shows them. Load starts
-        ' collapsed at 210.
+        ' collapsed.
         If Me.Height > 240 Then
             Me.Height = 240
         Else
@@ -275,7 +275,7 @@ Friend Class frmTip
         If GetSetting(My.Application.Info.Title, "Options", "CurrentDay", CStr(0)) = "0" Then
             SaveSetting(My.Application.Info.Title, "Options", "CurrentDay", CStr(Today()))
         End If
-        ' The stored day is the culture-formatted string saved at 239. Any difference from today,
+        ' The stored day is the culture-formatted string saved above. Any difference from today,
         ' not just a later date, advances one tip.
         If Today() <> GetSetting(My.Application.Info.Title, "Options", "CurrentDay", CStr(0)) Then
             '-- New day, save New Day, reset flag, increase pointer
@@ -332,7 +332,7 @@ Friend Class frmTip
         SaveSetting(My.Application.Info.Title, "Options", "MinuteTimerInterval", scrMInterval.Value)
         SaveSetting(My.Application.Info.Title, "Options", "CurrentTip", CurrentTip)
         ' Position is saved only from a normal window, so a minimized window's coordinates are
-        ' never restored at 207.
+        ' never restored in Load.
         If Me.WindowState <> FormWindowState.Minimized Then
             SaveSetting(My.Application.Info.Title, "Options", "MainLeft", Me.Left)
             SaveSetting(My.Application.Info.Title, "Options", "MainTop", Me.Top)
