@@ -234,15 +234,13 @@ Friend Class frmTip
         chkStopVoice.CheckState = CShort(GetSetting(My.Application.Info.Title, "Options", "Stop", CStr(CheckState.Checked)))
         chkTimeron.CheckState = CShort(GetSetting(My.Application.Info.Title, "Options", "TimerOn", CStr(CheckState.Checked)))
         chkTrayIcon.CheckState = CShort(GetSetting(My.Application.Info.Title, "Options", "TrayIcon", CStr(CheckState.Checked)))
-        ' The fallback is CStr(CheckState.Checked), which is "1", so a first run starts at tip 1.
-        CurrentTip = CInt(GetSetting(My.Application.Info.Title, "Options", "CurrentTip", CStr(CheckState.Checked)))
+        CurrentTip = CInt(GetSetting(My.Application.Info.Title, "Options", "CurrentTip", "1"))
 
-        ' The same fallback gives a 1 hour default interval.
-        scrHInterval.Value = CShort(GetSetting(My.Application.Info.Title, "Options", "HourTimerInterval", CStr(CheckState.Checked)))
-        scrMInterval.Value = CShort(GetSetting(My.Application.Info.Title, "Options", "MinuteTimerInterval", CStr(15)))
+        scrHInterval.Value = CShort(GetSetting(My.Application.Info.Title, "Options", "HourTimerInterval", "1"))
+        scrMInterval.Value = CShort(GetSetting(My.Application.Info.Title, "Options", "MinuteTimerInterval", "15"))
 
-        Me.Left = CInt(GetSetting(My.Application.Info.Title, "Options", "MainLeft", CStr(70)))
-        Me.Top = CInt(GetSetting(My.Application.Info.Title, "Options", "MainTop", CStr(70)))
+        Me.Left = CInt(GetSetting(My.Application.Info.Title, "Options", "MainLeft", "70"))
+        Me.Top = CInt(GetSetting(My.Application.Info.Title, "Options", "MainTop", "70"))
 
         Me.Height = 240 ' Make the form short
 
@@ -272,12 +270,12 @@ Friend Class frmTip
 
 
         '-- CHECK First Time Running Today
-        If GetSetting(My.Application.Info.Title, "Options", "CurrentDay", CStr(0)) = "0" Then
+        If GetSetting(My.Application.Info.Title, "Options", "CurrentDay", "0") = "0" Then
             SaveSetting(My.Application.Info.Title, "Options", "CurrentDay", CStr(Today()))
         End If
         ' The stored day is the culture-formatted string saved above. Any difference from today,
         ' not just a later date, advances one tip.
-        If Today() <> GetSetting(My.Application.Info.Title, "Options", "CurrentDay", CStr(0)) Then
+        If Today() <> GetSetting(My.Application.Info.Title, "Options", "CurrentDay", "0") Then
             '-- New day, save New Day, reset flag, increase pointer
             SaveSetting(My.Application.Info.Title, "Options", "CurrentDay", CStr(Today()))
             ' May go one past the last tip. LoadTips wraps it back to 1.
@@ -344,7 +342,7 @@ Friend Class frmTip
     '-- was the timer clock "tick", the period was reached?
     Private Sub Timer1_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Timer1.Tick
         '-- only if a new day started
-        If Today() <> GetSetting(My.Application.Info.Title, "Options", "CurrentDay", CStr(0)) Then
+        If Today() <> GetSetting(My.Application.Info.Title, "Options", "CurrentDay", "0") Then
             '-- New day, save New Day, reset flag, increase pointer
             SaveSetting(My.Application.Info.Title, "Options", "CurrentDay", CStr(Today()))
             ' The day check runs every tick even when reminders are off, so tips advance
