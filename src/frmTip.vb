@@ -53,23 +53,22 @@ Friend Class frmTip
         End If
 
         '-- encryption YES/NO
-        Dim make As Integer
+        Dim encrypted As Integer
         ' Any path containing ".enc", not just one ending in it, is treated as encoded.
         If InStr(sFile, ".enc") <> 0 Then
-            make = 1
+            encrypted = 1
         Else
-            make = 0
+            encrypted = 0
         End If
 
         '-- Open the file using the next available file number         
         iFile = FreeFile()
-        ' -1 keeps the default record length for sequential input.
-        FileOpen(iFile, sFile, OpenMode.Input, OpenAccess.Default, OpenShare.Default, -1)
+        FileOpen(iFile, sFile, OpenMode.Input)
         Do While Not EOF(iFile)
             '-- Read the file one line at a time.
             strRecord = LineInput(iFile)
             '-- Add line to collection
-            txtrs.Add(strRecord, , , )
+            txtrs.Add(strRecord)
         Loop
         '-- Close the file
         FileClose(iFile)
@@ -90,7 +89,7 @@ Friend Class frmTip
         SaveSetting(My.Application.Info.Title, "Options", "CurrentTip", CurrentTip)
 
         '-- display current record
-        If make = 1 Then
+        If encrypted = 1 Then
             ' Each line is passed to RetEncTxt on its own, so every encoded line must stand alone.
             lblTipText.Text = RetEncTxt(txtrs(CurrentTip))
         Else
