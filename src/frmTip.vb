@@ -194,7 +194,7 @@ Friend Class frmTip
     End Sub
 
     '-- the background needs to be painted
-    Private Sub Form1_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
+    Private Sub frmTip_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
         ' Alpha 80 and 150 let the two corners blend with the form's back colour.
         Dim C1 As Color = Color.FromArgb(80, 240, 240, 138)
         Dim C2 As Color = Color.FromArgb(150, 100, 100, 100)
